@@ -44,4 +44,16 @@ Public Class PasswordResetPageTests
         Assert.Contains("needs a security administrator", ErrorPage.Content.ReadAsStringAsync().Result)
     End Sub
 
+    <Fact>
+    Public Sub LinksServeTheInstallerAndTheGuide()
+        Dim Client As HttpClient = SignedIn("admin")
+        Dim Page As String = Fetch(Client, "passwordreset.aspx").Content.ReadAsStringAsync().Result
+        For Each Link In {("DownloadButton", "DownloadPortalInstaller"), ("InstallGuideButton", "DownloadInstallGuide")}
+            Assert.Matches("id=""" & Link.Item1 & """[^>]* onclick=""" & Link.Item2 & "\(\);""", Page)
+            Dim Target As Match = Regex.Match(Page, "function " & Link.Item2 & "\(\) \{[^}]*'(/[^']+)'")
+            Assert.True(Target.Success)
+            Assert.Equal(HttpStatusCode.OK, Fetch(Client, Target.Groups(1).Value).StatusCode)
+        Next
+    End Sub
+
 End Class
