@@ -54,8 +54,5 @@ if [ "$mode" = start ]; then
   echo "The site is up: $address (Ctrl+C stops it)"
   wait
 else
-  set +e
   dotnet test tests/Tests.vbproj -nologo
-  status=$?
-  exit $status
 fi
