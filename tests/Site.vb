@@ -2,6 +2,7 @@
 Public Module Site
 
     Private ReadOnly Source As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "src")
+    Private ReadOnly ConnectionString As String = XDocument.Load(Path.Combine(Source, "web.config")).Descendants("connectionStrings").Elements("add").First().@connectionString
 
     ''' <summary>A client signed in as one of the accounts of the sign-in list; it keeps its session and follows no redirect.</summary>
     Public Function SignedIn(ByVal Account As String) As HttpClient
@@ -17,7 +18,6 @@ Public Module Site
 
     ''' <summary>Runs SQL against the site's database, with Values as the parameters @p0, @p1 and so on.</summary>
     Public Sub Execute(ByVal Sql As String, ByVal ParamArray Values() As Object)
-        Dim ConnectionString As String = XDocument.Load(Path.Combine(Source, "web.config")).Descendants("connectionStrings").Elements("add").First().@connectionString
         Using Connection As New MySqlConnection(ConnectionString), Command As New MySqlCommand(Sql, Connection)
             For I As Integer = 0 To Values.Length - 1
                 Command.Parameters.AddWithValue("@p" & I, Values(I))
