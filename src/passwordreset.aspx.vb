@@ -28,7 +28,6 @@ Public Class admin_passwordreset
     Public Sub PopulateFields()
 
         Dim Data As DataTable
-        Dim ImagePath As String = ""
 
         Data = New DataTable
 
