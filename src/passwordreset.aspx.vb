@@ -29,8 +29,6 @@ Public Class admin_passwordreset
 
         Dim Data As DataTable
 
-        Data = New DataTable
-
         Data = Common.QueryPasswordResetStatistics
 
 
